@@ -302,8 +302,8 @@ Module Module1_ZFile
             s = ""
             For j As Integer = 0 To 11
                 ' The readers take exactly two characters per field after removing spaces. If
-                ' HEXss returns any other width, every later field in the row shifts.
-                s = s & HEXss(ReadData(I, j)) & Space(1)
+                ' NUMtoHEX returns any other width, every later field in the row shifts.
+                s = s & NUMtoHEX(ReadData(I, j)) & Space(1)
             Next j
             StrWrite(I) = s
         Next
@@ -315,7 +315,7 @@ Module Module1_ZFile
         For I = A To B
             s = ""
             For j As Integer = 0 To 16
-                s = s & HEXss(ReadData31(I, j)) & Space(1)
+                s = s & NUMtoHEX(ReadData31(I, j)) & Space(1)
             Next j
             StrWrite31(I) = s
         Next

@@ -1,0 +1,18 @@
+Public Class Form1
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Com1Max = ComboBox1.Items.Count
+        DGV.Rows.Add(16)
+        For i As Integer = 0 To 15
+            DGV.Item(0, i).Value = i + 1
+        Next
+        FormDataLoad()
+        ReadToLoad()
+    End Sub
+
+    ' Each band reads "min-max" in MHz.
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        Dim band() As String = Split(ComboBox1.SelectedItem, "-")
+        RXFQMin = band(0)
+        RXFQMax = band(1)
+    End Sub
+End Class
