@@ -56,7 +56,7 @@ Module Module1_Read_Write
                                 ' Com1Max - 1 if it runs to the end.
                                 For m As Integer = 0 To Com1Max - 1
                                     Form1.ComboBox1.SelectedIndex = m
-                                    If RXFQMin < CDbl("&H" & O1) / 100000 < RXFQMax Then
+                                    If RXFQMin < CDbl("&H" & O1) / 100000 And CDbl("&H" & O1) / 100000 < RXFQMax Then
                                         Exit For
                                     End If
 
@@ -87,7 +87,7 @@ Module Module1_Read_Write
                                     Else
                                         For m As Integer = 0 To Com1Max - 1
                                             Form1.ComboBox1.SelectedIndex = m
-                                            If RXFQMin < CDbl("&H" & O1) / 100000 < RXFQMax Then
+                                            If RXFQMin < CDbl("&H" & O1) / 100000 And CDbl("&H" & O1) / 100000 < RXFQMax Then
                                                 Exit For
                                             End If
 
@@ -223,7 +223,7 @@ Module Module1_Read_Write
                                 Else
                                     For m As Integer = 0 To Com1Max - 1
                                         Form1.ComboBox1.SelectedIndex = m
-                                        If RXFQMin < Val(O1) / 100000 < RXFQMax Then
+                                        If RXFQMin < Val(O1) / 100000 And Val(O1) / 100000 < RXFQMax Then
                                             Exit For
                                         End If
 
