@@ -64,15 +64,22 @@ Partial Class Form1
         Me.Label17 = New System.Windows.Forms.Label()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
         CType(Me.DGV, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox3.SuspendLayout()
+        Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
         'DGV
         '
         Me.DGV.AllowUserToAddRows = False
         Me.DGV.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column9, Me.Column10, Me.Column11, Me.Column12, Me.Column13})
-        Me.DGV.Location = New System.Drawing.Point(12, 12)
+        Me.DGV.Location = New System.Drawing.Point(12, 36)
         Me.DGV.Name = "DGV"
         Me.DGV.RowHeadersVisible = False
         Me.DGV.Size = New System.Drawing.Size(880, 378)
@@ -165,7 +172,7 @@ Partial Class Form1
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(12, 403)
+        Me.Label1.Location = New System.Drawing.Point(12, 427)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(90, 20)
         Me.Label1.Text = "Band (MHz)"
@@ -174,13 +181,13 @@ Partial Class Form1
         '
         Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox1.Items.AddRange(New Object() {"136-174", "350-400", "400-480"})
-        Me.ComboBox1.Location = New System.Drawing.Point(106, 400)
+        Me.ComboBox1.Location = New System.Drawing.Point(106, 424)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(110, 21)
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(232, 403)
+        Me.Label2.Location = New System.Drawing.Point(232, 427)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(90, 20)
         Me.Label2.Text = "Channel"
@@ -189,13 +196,13 @@ Partial Class Form1
         '
         Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox2.Items.AddRange(New Object() {"1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15", "16"})
-        Me.ComboBox2.Location = New System.Drawing.Point(326, 400)
+        Me.ComboBox2.Location = New System.Drawing.Point(326, 424)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.Size = New System.Drawing.Size(110, 21)
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(452, 403)
+        Me.Label3.Location = New System.Drawing.Point(452, 427)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(90, 20)
         Me.Label3.Text = "Squelch time"
@@ -204,13 +211,13 @@ Partial Class Form1
         '
         Me.ComboBox3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox3.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
-        Me.ComboBox3.Location = New System.Drawing.Point(546, 400)
+        Me.ComboBox3.Location = New System.Drawing.Point(546, 424)
         Me.ComboBox3.Name = "ComboBox3"
         Me.ComboBox3.Size = New System.Drawing.Size(110, 21)
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(672, 403)
+        Me.Label4.Location = New System.Drawing.Point(672, 427)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(90, 20)
         Me.Label4.Text = "Option 4"
@@ -219,13 +226,13 @@ Partial Class Form1
         '
         Me.ComboBox4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox4.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
-        Me.ComboBox4.Location = New System.Drawing.Point(766, 400)
+        Me.ComboBox4.Location = New System.Drawing.Point(766, 424)
         Me.ComboBox4.Name = "ComboBox4"
         Me.ComboBox4.Size = New System.Drawing.Size(110, 21)
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(12, 431)
+        Me.Label5.Location = New System.Drawing.Point(12, 455)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(90, 20)
         Me.Label5.Text = "Option 5"
@@ -234,13 +241,13 @@ Partial Class Form1
         '
         Me.ComboBox5.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox5.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
-        Me.ComboBox5.Location = New System.Drawing.Point(106, 428)
+        Me.ComboBox5.Location = New System.Drawing.Point(106, 452)
         Me.ComboBox5.Name = "ComboBox5"
         Me.ComboBox5.Size = New System.Drawing.Size(110, 21)
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(232, 431)
+        Me.Label7.Location = New System.Drawing.Point(232, 455)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(90, 20)
         Me.Label7.Text = "RX level"
@@ -249,13 +256,13 @@ Partial Class Form1
         '
         Me.ComboBox7.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox7.Items.AddRange(New Object() {"Low", "High"})
-        Me.ComboBox7.Location = New System.Drawing.Point(326, 428)
+        Me.ComboBox7.Location = New System.Drawing.Point(326, 452)
         Me.ComboBox7.Name = "ComboBox7"
         Me.ComboBox7.Size = New System.Drawing.Size(110, 21)
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(452, 431)
+        Me.Label8.Location = New System.Drawing.Point(452, 455)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(90, 20)
         Me.Label8.Text = "TX level"
@@ -264,13 +271,13 @@ Partial Class Form1
         '
         Me.ComboBox8.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox8.Items.AddRange(New Object() {"1", "2", "3", "4"})
-        Me.ComboBox8.Location = New System.Drawing.Point(546, 428)
+        Me.ComboBox8.Location = New System.Drawing.Point(546, 452)
         Me.ComboBox8.Name = "ComboBox8"
         Me.ComboBox8.Size = New System.Drawing.Size(110, 21)
         '
         'Label9
         '
-        Me.Label9.Location = New System.Drawing.Point(672, 431)
+        Me.Label9.Location = New System.Drawing.Point(672, 455)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(90, 20)
         Me.Label9.Text = "Sub-tone"
@@ -279,13 +286,13 @@ Partial Class Form1
         '
         Me.ComboBox9.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox9.Items.AddRange(New Object() {"None", "CDCSS 1", "CDCSS 3", "4", "1200"})
-        Me.ComboBox9.Location = New System.Drawing.Point(766, 428)
+        Me.ComboBox9.Location = New System.Drawing.Point(766, 452)
         Me.ComboBox9.Name = "ComboBox9"
         Me.ComboBox9.Size = New System.Drawing.Size(110, 21)
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(12, 459)
+        Me.Label10.Location = New System.Drawing.Point(12, 483)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(90, 20)
         Me.Label10.Text = "Squelch"
@@ -294,13 +301,13 @@ Partial Class Form1
         '
         Me.ComboBox10.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox10.Items.AddRange(New Object() {"None", "150 ms", "2 s", "4 s", "1200 ms"})
-        Me.ComboBox10.Location = New System.Drawing.Point(106, 456)
+        Me.ComboBox10.Location = New System.Drawing.Point(106, 480)
         Me.ComboBox10.Name = "ComboBox10"
         Me.ComboBox10.Size = New System.Drawing.Size(110, 21)
         '
         'Label11
         '
-        Me.Label11.Location = New System.Drawing.Point(232, 459)
+        Me.Label11.Location = New System.Drawing.Point(232, 483)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(90, 20)
         Me.Label11.Text = "Option 11"
@@ -309,13 +316,13 @@ Partial Class Form1
         '
         Me.ComboBox11.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox11.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
-        Me.ComboBox11.Location = New System.Drawing.Point(326, 456)
+        Me.ComboBox11.Location = New System.Drawing.Point(326, 480)
         Me.ComboBox11.Name = "ComboBox11"
         Me.ComboBox11.Size = New System.Drawing.Size(110, 21)
         '
         'Label12
         '
-        Me.Label12.Location = New System.Drawing.Point(452, 459)
+        Me.Label12.Location = New System.Drawing.Point(452, 483)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(90, 20)
         Me.Label12.Text = "Option 12"
@@ -324,13 +331,13 @@ Partial Class Form1
         '
         Me.ComboBox12.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox12.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"})
-        Me.ComboBox12.Location = New System.Drawing.Point(546, 456)
+        Me.ComboBox12.Location = New System.Drawing.Point(546, 480)
         Me.ComboBox12.Name = "ComboBox12"
         Me.ComboBox12.Size = New System.Drawing.Size(110, 21)
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(672, 459)
+        Me.Label14.Location = New System.Drawing.Point(672, 483)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(90, 20)
         Me.Label14.Text = "Channels"
@@ -338,34 +345,34 @@ Partial Class Form1
         'ComboBox14
         '
         Me.ComboBox14.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox14.Location = New System.Drawing.Point(766, 456)
+        Me.ComboBox14.Location = New System.Drawing.Point(766, 480)
         Me.ComboBox14.Name = "ComboBox14"
         Me.ComboBox14.Size = New System.Drawing.Size(110, 21)
         '
         'CheckBox1
         '
-        Me.CheckBox1.Location = New System.Drawing.Point(12, 484)
+        Me.CheckBox1.Location = New System.Drawing.Point(12, 508)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Size = New System.Drawing.Size(106, 24)
         Me.CheckBox1.Text = "Option 1"
         '
         'CheckBox2
         '
-        Me.CheckBox2.Location = New System.Drawing.Point(122, 484)
+        Me.CheckBox2.Location = New System.Drawing.Point(122, 508)
         Me.CheckBox2.Name = "CheckBox2"
         Me.CheckBox2.Size = New System.Drawing.Size(106, 24)
         Me.CheckBox2.Text = "Option 2"
         '
         'CheckBox3
         '
-        Me.CheckBox3.Location = New System.Drawing.Point(232, 484)
+        Me.CheckBox3.Location = New System.Drawing.Point(232, 508)
         Me.CheckBox3.Name = "CheckBox3"
         Me.CheckBox3.Size = New System.Drawing.Size(106, 24)
         Me.CheckBox3.Text = "KT558 option"
         '
         'Label16
         '
-        Me.Label16.Location = New System.Drawing.Point(12, 515)
+        Me.Label16.Location = New System.Drawing.Point(12, 539)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(90, 20)
         Me.Label16.Text = "Password"
@@ -373,13 +380,13 @@ Partial Class Form1
         'TextBox1
         '
         Me.TextBox1.MaxLength = 13
-        Me.TextBox1.Location = New System.Drawing.Point(106, 512)
+        Me.TextBox1.Location = New System.Drawing.Point(106, 536)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(110, 21)
         '
         'Label17
         '
-        Me.Label17.Location = New System.Drawing.Point(232, 515)
+        Me.Label17.Location = New System.Drawing.Point(232, 539)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(90, 20)
         Me.Label17.Text = "New password"
@@ -387,7 +394,7 @@ Partial Class Form1
         'TextBox2
         '
         Me.TextBox2.MaxLength = 13
-        Me.TextBox2.Location = New System.Drawing.Point(326, 512)
+        Me.TextBox2.Location = New System.Drawing.Point(326, 536)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(110, 21)
         '
@@ -397,7 +404,7 @@ Partial Class Form1
         Me.GroupBox3.Controls.Add(Me.ComboBox13)
         Me.GroupBox3.Controls.Add(Me.Label15)
         Me.GroupBox3.Controls.Add(Me.ComboBox15)
-        Me.GroupBox3.Location = New System.Drawing.Point(898, 12)
+        Me.GroupBox3.Location = New System.Drawing.Point(898, 36)
         Me.GroupBox3.Name = "GroupBox3"
         Me.GroupBox3.Size = New System.Drawing.Size(220, 90)
         Me.GroupBox3.Text = "M31"
@@ -432,9 +439,40 @@ Partial Class Form1
         Me.ComboBox15.Name = "ComboBox15"
         Me.ComboBox15.Size = New System.Drawing.Size(110, 21)
         '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(1130, 24)
+        '
+        'FileToolStripMenuItem
+        '
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.SaveToolStripMenuItem})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Text = "&File"
+        '
+        'OpenToolStripMenuItem
+        '
+        Me.OpenToolStripMenuItem.Name = "OpenToolStripMenuItem"
+        Me.OpenToolStripMenuItem.Text = "&Open..."
+        '
+        'SaveToolStripMenuItem
+        '
+        Me.SaveToolStripMenuItem.Name = "SaveToolStripMenuItem"
+        Me.SaveToolStripMenuItem.Text = "&Save..."
+        '
+        'OpenFileDialog1
+        '
+        Me.OpenFileDialog1.Filter = "Data files (*.dat)|*.dat"
+        '
+        'SaveFileDialog1
+        '
+        Me.SaveFileDialog1.Filter = "Data files (*.dat)|*.dat"
+        '
         'Form1
         '
-        Me.ClientSize = New System.Drawing.Size(1130, 540)
+        Me.ClientSize = New System.Drawing.Size(1130, 564)
         Me.Controls.Add(Me.DGV)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.ComboBox1)
@@ -468,10 +506,14 @@ Partial Class Form1
         Me.Controls.Add(Me.Label17)
         Me.Controls.Add(Me.TextBox2)
         Me.Controls.Add(Me.GroupBox3)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "Form1"
         Me.Text = "Analog1"
         CType(Me.DGV, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox3.ResumeLayout(False)
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -527,4 +569,10 @@ Partial Class Form1
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
 End Class

@@ -15,4 +15,16 @@ Public Class Form1
         RXFQMin = band(0)
         RXFQMax = band(1)
     End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OpenToolStripMenuItem.Click
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then File_Open(OpenFileDialog1.FileName)
+    End Sub
+
+    ' WRITEMIMA puts the password from TextBox1 and TextBox2 into the buffer that is saved.
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveToolStripMenuItem.Click
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
+            WRITEMIMA()
+            File_Save(SaveFileDialog1.FileName)
+        End If
+    End Sub
 End Class

@@ -13,6 +13,26 @@ Friend Module Start
         f.Show()
         Return f
     End Function
+
+    ' Runs act and returns the text of the message box it shows, or Nothing. A message box blocks:
+    ' a Timer on this thread ticks inside its modal loop, reads the text (Mono's message box keeps
+    ' it in msgbox_text) and closes the box.
+    Function MessageShown(ByVal act As Action) As String
+        Dim shown As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
+                                   Dim box As Form = Application.OpenForms(i)
+                                   If TypeOf box Is Form1 Then Continue For
+                                   shown = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+                                   box.Close()
+                               Next
+                           End Sub
+        t.Start()
+        act()
+        t.Dispose()
+        Return shown
+    End Function
 End Module
 
 Public Class StartTests
