@@ -52,6 +52,8 @@ Partial Class Form1
         Me.ComboBox12 = New System.Windows.Forms.ComboBox()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.ComboBox14 = New System.Windows.Forms.ComboBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.ComboBox6 = New System.Windows.Forms.ComboBox()
         Me.Label13 = New System.Windows.Forms.Label()
         Me.ComboBox13 = New System.Windows.Forms.ComboBox()
         Me.Label15 = New System.Windows.Forms.Label()
@@ -370,6 +372,21 @@ Partial Class Form1
         Me.CheckBox3.Size = New System.Drawing.Size(106, 24)
         Me.CheckBox3.Text = "KT558 option"
         '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(452, 511)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(90, 20)
+        Me.Label6.Text = "Model"
+        '
+        'ComboBox6
+        '
+        Me.ComboBox6.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox6.Items.AddRange(New Object() {"M31", "KT558"})
+        Me.ComboBox6.Location = New System.Drawing.Point(546, 508)
+        Me.ComboBox6.Name = "ComboBox6"
+        Me.ComboBox6.Size = New System.Drawing.Size(110, 21)
+        '
         'Label16
         '
         Me.Label16.Location = New System.Drawing.Point(12, 539)
@@ -498,6 +515,8 @@ Partial Class Form1
         Me.Controls.Add(Me.ComboBox12)
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.ComboBox14)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.ComboBox6)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.CheckBox2)
         Me.Controls.Add(Me.CheckBox3)
@@ -557,6 +576,8 @@ Partial Class Form1
     Friend WithEvents ComboBox12 As System.Windows.Forms.ComboBox
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents ComboBox14 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox6 As System.Windows.Forms.ComboBox
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents ComboBox13 As System.Windows.Forms.ComboBox
     Friend WithEvents Label15 As System.Windows.Forms.Label

@@ -8,7 +8,6 @@ Friend Module Start
         Dim shipped As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataLoad.dat")
         IO.File.Copy(shipped, IO.Path.Combine(Application.StartupPath, "DataLoad.dat"), True)
         Global.Analog1.My.MyProject.Forms.Form1 = Nothing
-        ISKT558 = False
         Dim f As Form1 = Global.Analog1.My.MyProject.Forms.Form1
         f.Show()
         Return f
