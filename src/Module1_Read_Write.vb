@@ -48,7 +48,8 @@ Module Module1_Read_Write
                         If O1 = "FFFFFFFF" Then
                             Form1.DGV.Item(1, i).Value = Nothing
                         Else
-                            Dim KVF As Single = CDbl("&H" & O1) / 1000000
+                            Form1.ComboBox14.Items.Add(i + 1)
+                            Dim KVF As Single = CDbl("&H" & O1) / 100000
                             If (RXFQMin < KVF) And (KVF < RXFQMax) Then
 
                             Else
@@ -81,7 +82,7 @@ Module Module1_Read_Write
                                 If O1 = "FFFFFFFF" Then
                                     Form1.DGV.Item(1, i).Value = Nothing
                                 Else
-                                    Dim KVF As Single = CDbl("&H" & O1) / 1000000
+                                    Dim KVF As Single = CDbl("&H" & O1) / 100000
                                     If (RXFQMin < KVF) And (KVF < RXFQMax) Then
 
                                     Else
@@ -97,10 +98,10 @@ Module Module1_Read_Write
                                 End If
                             Catch
                                 Form1.DGV.Item(1, i).Value = ""
-                                ReadData31(i + 1 + 5, 7) = &HFF
-                                ReadData31(i + 1 + 5, 8) = &HFF
-                                ReadData31(i + 1 + 5, 9) = &HFF
-                                ReadData31(i + 1 + 5, 10) = &HFF
+                                ReadData31(i + 5, 7) = &HFF
+                                ReadData31(i + 5, 8) = &HFF
+                                ReadData31(i + 5, 9) = &HFF
+                                ReadData31(i + 5, 10) = &HFF
                                 Continue For
                             End Try
                         End If

@@ -64,7 +64,7 @@ Module Module1_ZFile
         '将装入数据存入磁盘
         Dim Jj As Integer
         SaveDatachang(5, 130)
-        SaveDatachang31(5, 22)
+        SaveDatachang31(5, 23)
         Dim sw As New System.IO.StreamWriter(FileName)
         sw.WriteLine(DatFirstName)
         sw.Flush()

@@ -48,14 +48,17 @@ Public Class FileTests
         IO.Directory.CreateDirectory(Dir)
         f.TextBox1.Text = "Ab9"
         WRITEMIMA()
+        ReadData31(23, 4) = &H12
         File_Save(path)
         ReadData31(22, 4) = 0
+        ReadData31(23, 4) = 0
         f.DGV.Item(1, 0).Value = Nothing
         File_Open(path)
         Assert.Equal({MCodeWRITE("A"), MCodeWRITE("b"), MCodeWRITE("9"), 255, 255, 255, 255, 255, 255, 255, 255, 255, 255},
                      Enumerable.Range(4, 13).Select(Function(j) CInt(ReadData31(22, j))))
         Assert.Equal("435.00000", f.DGV.Item(1, 0).Value)
         Assert.Equal("D023N", f.DGV.Item(4, 1).Value)
+        Assert.Equal(&H12, CInt(ReadData31(23, 4)))
 
         ' A new password equal to the old one clears it.
         f.TextBox2.Text = "Ab9"

@@ -8,6 +8,8 @@ Friend Module Start
         Dim shipped As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DataLoad.dat")
         IO.File.Copy(shipped, IO.Path.Combine(Application.StartupPath, "DataLoad.dat"), True)
         Global.Analog1.My.MyProject.Forms.Form1 = Nothing
+        ' No band yet, as at a fresh start.
+        RXFQMin = 0 : RXFQMax = 0
         Dim f As Form1 = Global.Analog1.My.MyProject.Forms.Form1
         f.Show()
         Return f
@@ -46,5 +48,12 @@ Public Class StartTests
         Assert.Equal(2, f.ComboBox4.SelectedIndex)
         ' The band that holds the channels' frequencies is chosen.
         Assert.Equal("400-480", f.ComboBox1.SelectedItem)
+        ' Both channels, which have their own transmit frequency, are in the channel list.
+        Assert.Equal(New Object() {"OFF", 1, 2}, f.ComboBox14.Items.Cast(Of Object)())
+        ' A band that already holds the channels is kept as it is.
+        Dim bandChanges As Integer = 0
+        AddHandler f.ComboBox1.SelectedIndexChanged, Sub() bandChanges += 1
+        ReadToLoad()
+        Assert.Equal(0, bandChanges)
     End Sub
 End Class
