@@ -8,7 +8,6 @@ Module TrsConverter
             ' Each channel uses a pair of rows starting at 7, so i = 15 gives rows 37 and 38. Row
             ' x gets only the header; the settings go into row x + 1.
             Dim x As Integer = (i * 2) + 7
-            Dim y As Integer = x + 1
             ' The address (i + 1) * 16 is split into two bytes, so i = 15 gives 256, which becomes
             ' hi = 1 and lo = 0. Since lo is always a multiple of 16, lo + 8 never carries into
             ' hi.
@@ -118,11 +117,11 @@ Module TrsConverter
             ' i * 17 is at most 255, so byte 1 is always 0 here.
             Dim y31 As Integer = (i * 17)
             Dim x31 As Integer = i + 5
-            Dim lo31 As Byte = y31 \ 256
-            Dim hi31 As Byte = y31 Mod 256
+            Dim hi31 As Byte = y31 \ 256
+            Dim lo31 As Byte = y31 Mod 256
             ReadData31(x31, 0) = &H57
-            ReadData31(x31, 1) = lo31
-            ReadData31(x31, 2) = hi31
+            ReadData31(x31, 1) = hi31
+            ReadData31(x31, 2) = lo31
             ReadData31(x31, 3) = &HD
             '------------------------------
             Dim y588 As Integer = ((i + 1) * 2) + 5
