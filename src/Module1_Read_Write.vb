@@ -28,7 +28,6 @@ Module Module1_Read_Write
         ReadBeginL = True  '控件事件
         If 1 = 1 Then
             Dim O1, O4, O5, O6 As String '保存接受到的信息
-            Dim CTCSHigh31, CTCSLow31 As Integer
             If ISKT558 = False Then
                 Form1.GroupBox3.Enabled = True
                 For i As Integer = 0 To Form1.DGV.Rows.Count - 1   '31的发射频率和接收频率的D byte是不一样的需要单独展列
@@ -68,13 +67,13 @@ Module Module1_Read_Write
                             ' shows as "435.00000".
                             Form1.DGV.Item(1, i).Value = Format(CDbl("&H" & O1) / 100000, "000.00000")
                         End If
-                        If O4 = "FFFFFFFF" Or CBool("00000000") Then
+                        If O4 = "FFFFFFFF" Then
                             Form1.DGV.Item(3, i).Value = Nothing
                         Else
                             Form1.DGV.Item(3, i).Value = Format(CDbl("&H" & O4) / 100000, "000.00000")
                         End If
                     Else '可以显示2个频率  FFFF=OFF
-                        If O1 = "FFFFFFFF" Or CBool("00000000") Then
+                        If O1 = "FFFFFFFF" Then
                             Form1.DGV.Item(1, i).Value = Nothing
                         Else
                             Form1.ComboBox14.Items.Add(i + 1)
@@ -110,8 +109,6 @@ Module Module1_Read_Write
                         ' and O4 is not used.
                         Form1.DGV.Item(3, i).Value = Form1.DGV.Item(1, i).Value
                     End If
-                    CTCSHigh31 = ReadData31(i + 5, 13)
-                    CTCSLow31 = ReadData31(i + 5, 12)
                     ' An empty string compares equal to Nothing here, so a blank cell and a
                     ' Nothing cell both count as no channel. Those rows keep whatever was already
                     ' in columns 2 to 12.
